@@ -1,0 +1,184 @@
+Imports System.IO
+Imports System.Text
+Imports System.Net
+Imports System.Xml
+
+Public Class XMLTools
+    '
+    ' This sample is provided as a guide to integrating with ProductCart's XML User Interface (XML UI) and is not
+    ' meant as a finished application.
+    ' For more information on ProductCart XML commands please visit the documentation StoreAdmin\XMLCommands.asp
+    '
+
+    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+
+        ' Location of the XML service.
+        Dim sXMLServiceUrl As String
+        Dim req As System.Net.WebRequest
+        Dim reader As StreamReader
+        Dim writer As StreamWriter
+        Dim respstream As Stream
+        Dim resp As WebResponse
+        Dim u As String
+        Dim requestbody As String
+        Dim pw As String
+        Dim pk As String
+        Dim partnerid As String
+        Dim strXMLData As String
+        Dim input As String
+
+        sXMLServiceUrl = tEndPoint.Text
+
+        If sXMLServiceUrl = "" Then
+            MessageBox.Show("You must enter a valid EndPoint")
+
+        Else
+            Try
+                req = WebRequest.Create(sXMLServiceUrl)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
+
+            ' Format the request headers, including method and content type.
+            With req
+                .Method = "POST"
+                .ContentType = "application/x-www-form-urlencoded"
+                .Headers.Add("XML-Agent", "ProductCart XML Partner")
+            End With
+
+
+            ' Format the data to be posted (Add the password and partner key).
+            partnerid = tPartnerID.Text
+            pw = tPassword.Text
+            pk = tPartnerKey.Text
+            u = tmethodname.Text
+            requestbody = XMLRequest.Text
+
+            ' Include your request body in the posted data.
+            strXMLData = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " ?>"
+            strXMLData = strXMLData & "<" & u & ">"
+            strXMLData = strXMLData & "<PartnerID>" & partnerid & "</PartnerID>"
+            strXMLData = strXMLData & "<PartnerPassword>" & pw & "</PartnerPassword>"
+            strXMLData = strXMLData & "<PartnerKey>" & pk & "</PartnerKey>"
+            ' The request body is appended as is and must be well-formed child elements of the
+            ' root.
+            strXMLData = strXMLData & requestbody
+            strXMLData = strXMLData & "</" & u & ">"
+
+            ' Send the request to the XML Interface.
+            Try
+                respstream = req.GetRequestStream()
+                writer = New StreamWriter(respstream)
+                writer.Write(strXMLData)
+                writer.Flush()
+                writer.Close()
+                respstream.Close()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
+
+            ' Obtain and parse the output stream and extract the response.
+            Try
+                resp = req.GetResponse()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
+
+            Try
+                respstream = resp.GetResponseStream()
+                ' The reply is decoded as ASCII, so any byte above 127 shows up as '?' in both the
+                ' raw echo and the tree.
+                reader = New StreamReader(respstream, System.Text.Encoding.ASCII)
+                input = reader.ReadToEnd()
+                ' Echo the Raw response.
+                XMLResponse.Text = input
+
+                ' Quotes are stripped along with NUL, CR and LF, so a declaration written as <?xml
+                ' version="1.0"?> becomes <?xml version=1.0?> and matches the literal removed
+                ' below.
+                input = Replace(input, Chr(0), "")
+                input = Replace(input, Chr(13), "")
+                input = Replace(input, Chr(10), "")
+                input = Replace(input, Chr(34), "")
+
+                input = Replace(input, vbCrLf, "")
+                input = Replace(input, vbCr, "")
+
+
+                ' This only matches a declaration with no encoding and no space before ?>; any
+                ' other declaration stays in the text.
+                input = Replace(input, "<?xml version=1.0?>", "")
+
+
+                Try
+
+
+                    Dim mDoc As XmlDataDocument = New XmlDataDocument()
+                    ' With no resolver, LoadXml does not fetch external DTDs or entities named in
+                    ' the reply.
+                    mDoc.XmlResolver = Nothing
+
+                    mDoc.LoadXml(input)
+
+                    TreeView1.Nodes.Clear()
+                    TreeView1.Nodes.Add(New TreeNode(mDoc.DocumentElement.Name))
+
+                    Dim tNode As New TreeNode
+                    ' Node 0 is the root added just above, after Clear emptied the tree.
+                    tNode = TreeView1.Nodes(0)
+
+                    AddNode(mDoc.DocumentElement, tNode)
+                    TreeView1.ExpandAll()
+                Catch xmle As XmlException
+                    MessageBox.Show(xmle.Message)
+                    Exit Sub
+                End Try
+
+
+                reader.Close()
+                respstream.Close()
+                resp.Close()
+            Catch ex As XmlException
+                If ex.Message = 14 Then
+                    MessageBox.Show("Web request timed out")
+                    Exit Sub
+                End If
+                MessageBox.Show("There was some exception: " & ex.Message)
+                Exit Sub
+            End Try
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' This recursively mirrors the XML children under inTreeNode, so recursion depth equals the
+    ''' nesting depth of the reply.
+    ''' </summary>
+    Private Sub AddNode(ByRef inXmlNode As XmlNode, ByRef inTreeNode As TreeNode)
+
+        Dim xNodeList As XmlNodeList
+        Dim xNode As XmlNode
+        Dim tNode As TreeNode
+        If inXmlNode.HasChildNodes Then
+            xNodeList = inXmlNode.ChildNodes
+            For x As Integer = 0 To xNodeList.Count - 1
+
+                xNode = inXmlNode.ChildNodes.Item(x)
+                inTreeNode.Nodes.Add(New TreeNode(xNode.Name))
+                ' This index lookup relies on inTreeNode being empty on entry, so child x is
+                ' always the node just added.
+                tNode = inTreeNode.Nodes(x)
+                AddNode(xNode, tNode)
+            Next
+        Else
+
+            ' Leaves, such as text or empty elements, show their trimmed markup or text in place
+            ' of their node name.
+            inTreeNode.Text = inXmlNode.OuterXml.Trim
+
+        End If
+    End Sub
+End Class
