@@ -58,9 +58,9 @@ Public Class XMLTools
             ' Include your request body in the posted data.
             strXMLData = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " ?>"
             strXMLData = strXMLData & "<" & u & ">"
-            strXMLData = strXMLData & "<PartnerID>" & partnerid & "</PartnerID>"
-            strXMLData = strXMLData & "<PartnerPassword>" & pw & "</PartnerPassword>"
-            strXMLData = strXMLData & "<PartnerKey>" & pk & "</PartnerKey>"
+            strXMLData = strXMLData & "<PartnerID>" & System.Security.SecurityElement.Escape(partnerid) & "</PartnerID>"
+            strXMLData = strXMLData & "<PartnerPassword>" & System.Security.SecurityElement.Escape(pw) & "</PartnerPassword>"
+            strXMLData = strXMLData & "<PartnerKey>" & System.Security.SecurityElement.Escape(pk) & "</PartnerKey>"
             ' The request body is appended as is and must be well-formed child elements of the
             ' root.
             strXMLData = strXMLData & requestbody
@@ -89,27 +89,24 @@ Public Class XMLTools
 
             Try
                 respstream = resp.GetResponseStream()
-                ' The reply is decoded as ASCII, so any byte above 127 shows up as '?' in both the
-                ' raw echo and the tree.
-                reader = New StreamReader(respstream, System.Text.Encoding.ASCII)
+                ' The reply is decoded as UTF-8, the default encoding of XML.
+                reader = New StreamReader(respstream, System.Text.Encoding.UTF8)
                 input = reader.ReadToEnd()
                 ' Echo the Raw response.
                 XMLResponse.Text = input
 
-                ' Quotes are stripped along with NUL, CR and LF, so a declaration written as <?xml
-                ' version="1.0"?> becomes <?xml version=1.0?> and matches the literal removed
-                ' below.
+                ' NUL, CR and LF are stripped, and the XML declaration is removed whatever its
+                ' attributes; quotes stay, as attribute values need them.
                 input = Replace(input, Chr(0), "")
                 input = Replace(input, Chr(13), "")
                 input = Replace(input, Chr(10), "")
-                input = Replace(input, Chr(34), "")
+                input = System.Text.RegularExpressions.Regex.Replace(input, "^<\?xml\s[^>]*\?>", "")
 
                 input = Replace(input, vbCrLf, "")
                 input = Replace(input, vbCr, "")
 
 
-                ' This only matches a declaration with no encoding and no space before ?>; any
-                ' other declaration stays in the text.
+                ' This only matches a declaration written without quotes.
                 input = Replace(input, "<?xml version=1.0?>", "")
 
 
@@ -133,6 +130,7 @@ Public Class XMLTools
                     AddNode(mDoc.DocumentElement, tNode)
                     TreeView1.ExpandAll()
                 Catch xmle As XmlException
+                    resp.Close()
                     MessageBox.Show(xmle.Message)
                     Exit Sub
                 End Try
@@ -141,8 +139,9 @@ Public Class XMLTools
                 reader.Close()
                 respstream.Close()
                 resp.Close()
-            Catch ex As XmlException
-                If ex.Message = 14 Then
+            Catch ex As Exception
+                resp.Close()
+                If TypeOf ex Is WebException AndAlso CType(ex, WebException).Status = WebExceptionStatus.Timeout Then
                     MessageBox.Show("Web request timed out")
                     Exit Sub
                 End If
