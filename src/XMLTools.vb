@@ -10,7 +10,7 @@ Public Class XMLTools
     ' For more information on ProductCart XML commands please visit the documentation StoreAdmin\XMLCommands.asp
     '
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         ' Location of the XML service.
         Dim sXMLServiceUrl As String
@@ -19,7 +19,7 @@ Public Class XMLTools
         Dim writer As StreamWriter
         Dim respstream As Stream
         Dim resp As WebResponse
-        Dim u As String
+        Dim methodname As String
         Dim requestbody As String
         Dim pw As String
         Dim pk As String
@@ -52,19 +52,19 @@ Public Class XMLTools
             partnerid = tPartnerID.Text
             pw = tPassword.Text
             pk = tPartnerKey.Text
-            u = tmethodname.Text
+            methodname = tmethodname.Text
             requestbody = XMLRequest.Text
 
             ' Include your request body in the posted data.
             strXMLData = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " ?>"
-            strXMLData = strXMLData & "<" & u & ">"
+            strXMLData = strXMLData & "<" & methodname & ">"
             strXMLData = strXMLData & "<PartnerID>" & System.Security.SecurityElement.Escape(partnerid) & "</PartnerID>"
             strXMLData = strXMLData & "<PartnerPassword>" & System.Security.SecurityElement.Escape(pw) & "</PartnerPassword>"
             strXMLData = strXMLData & "<PartnerKey>" & System.Security.SecurityElement.Escape(pk) & "</PartnerKey>"
             ' The request body is appended as is and must be well-formed child elements of the
             ' root.
             strXMLData = strXMLData & requestbody
-            strXMLData = strXMLData & "</" & u & ">"
+            strXMLData = strXMLData & "</" & methodname & ">"
 
             ' Send the request to the XML Interface.
             Try
