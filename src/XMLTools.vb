@@ -17,7 +17,7 @@ Public Class XMLTools
         Dim req As System.Net.WebRequest
         Dim reader As StreamReader
         Dim writer As StreamWriter
-        Dim respstream As Stream
+        Dim datastream As Stream
         Dim resp As WebResponse
         Dim methodname As String
         Dim requestbody As String
@@ -68,12 +68,12 @@ Public Class XMLTools
 
             ' Send the request to the XML Interface.
             Try
-                respstream = req.GetRequestStream()
-                writer = New StreamWriter(respstream)
+                datastream = req.GetRequestStream()
+                writer = New StreamWriter(datastream)
                 writer.Write(strXMLData)
                 writer.Flush()
                 writer.Close()
-                respstream.Close()
+                datastream.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 Exit Sub
@@ -88,9 +88,9 @@ Public Class XMLTools
             End Try
 
             Try
-                respstream = resp.GetResponseStream()
+                datastream = resp.GetResponseStream()
                 ' The reply is decoded as UTF-8, the default encoding of XML.
-                reader = New StreamReader(respstream, System.Text.Encoding.UTF8)
+                reader = New StreamReader(datastream, System.Text.Encoding.UTF8)
                 input = reader.ReadToEnd()
                 ' Echo the Raw response.
                 XMLResponse.Text = input
@@ -137,7 +137,7 @@ Public Class XMLTools
 
 
                 reader.Close()
-                respstream.Close()
+                datastream.Close()
                 resp.Close()
             Catch ex As Exception
                 resp.Close()
