@@ -56,7 +56,7 @@ Public Class XMLTools
             requestbody = XMLRequest.Text
 
             ' Include your request body in the posted data.
-            strXMLData = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " ?>"
+            strXMLData = "<?xml version=" & ControlChars.Quote & "1.0" & ControlChars.Quote & " ?>"
             strXMLData = strXMLData & "<" & methodname & ">"
             strXMLData = strXMLData & "<PartnerID>" & System.Security.SecurityElement.Escape(partnerid) & "</PartnerID>"
             strXMLData = strXMLData & "<PartnerPassword>" & System.Security.SecurityElement.Escape(pw) & "</PartnerPassword>"
@@ -97,9 +97,9 @@ Public Class XMLTools
 
                 ' NUL, CR and LF are stripped, and the XML declaration is removed whatever its
                 ' attributes; quotes stay, as attribute values need them.
-                input = Replace(input, Chr(0), "")
-                input = Replace(input, Chr(13), "")
-                input = Replace(input, Chr(10), "")
+                input = Replace(input, vbNullChar, "")
+                input = Replace(input, vbCr, "")
+                input = Replace(input, vbLf, "")
                 input = System.Text.RegularExpressions.Regex.Replace(input, "^<\?xml\s[^>]*\?>", "")
 
                 input = Replace(input, vbCrLf, "")
