@@ -14,7 +14,7 @@ Public Class XMLTools
 
         ' Location of the XML service.
         Dim sXMLServiceUrl As String
-        Dim req As System.Net.WebRequest
+        Dim req As WebRequest
         Dim reader As StreamReader
         Dim writer As StreamWriter
         Dim datastream As Stream
@@ -90,7 +90,7 @@ Public Class XMLTools
             Try
                 datastream = resp.GetResponseStream()
                 ' The reply is decoded as UTF-8, the default encoding of XML.
-                reader = New StreamReader(datastream, System.Text.Encoding.UTF8)
+                reader = New StreamReader(datastream, Encoding.UTF8)
                 input = reader.ReadToEnd()
                 ' Echo the Raw response.
                 XMLResponse.Text = input
@@ -123,7 +123,7 @@ Public Class XMLTools
                     TreeView1.Nodes.Clear()
                     TreeView1.Nodes.Add(New TreeNode(mDoc.DocumentElement.Name))
 
-                    Dim tNode As New TreeNode
+                    Dim tNode As TreeNode
                     ' Node 0 is the root added just above, after Clear emptied the tree.
                     tNode = TreeView1.Nodes(0)
 
